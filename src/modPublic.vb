@@ -11,8 +11,7 @@ Module ModPublic
         Try
             ' Nothing is logged unless the folder already exists; this method never creates it.
             If (IO.Directory.Exists(lstSettingFiles)) Then
-                Dim filename As String = String.Empty
-                filename = lstSettingFiles & "\Errors.txt"
+                Dim filename As String = lstSettingFiles & "\Errors.txt"
                 If Not (IO.File.Exists(filename)) Then
                     ' Close releases the handle Create returns, so the writer below can open the
                     ' file.
